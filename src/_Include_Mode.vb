@@ -1,0 +1,30 @@
+Imports Microsoft.VisualBasic
+#Region " WebForm1 的 Namespace 宣告"
+#End Region
+Partial Public Class _Include_Mode
+    Public SytavexPersonal_Host_Class_Object As Object
+    Private Slot1, Slot2, Slot3, Slot4, Slot5, Slot6, Slot7, Slot8, Slot9, Slot10, Slot11, Slot12 As Object, Slot13 As Object
+    Private Response As System.Web.HttpResponse = System.Web.HttpContext.Current.Response
+    Private Request As System.Web.HttpRequest = System.Web.HttpContext.Current.Request
+    Private Application As System.Web.HttpApplicationState = System.Web.HttpContext.Current.Application
+    Private Server As System.Web.HttpServerUtility = System.Web.HttpContext.Current.Server
+    Private Session As System.Web.SessionState.HttpSessionState = System.Web.HttpContext.Current.Session
+    Public Sub SytavexPersonal_InitIncludeFiles()
+    End Sub
+    Public Sub SytavexPersonal_UnloadIncludeFiles()
+    End Sub
+
+
+    Public Sub SytavexPersonal_Page_Init()
+        On Error GoTo SytavexPersonal_Err
+        Response.Write("" & vbCrLf)
+        Exit Sub
+
+SytavexPersonal_Err:
+        Dim SytavexPersonal_Error As String
+        SytavexPersonal_Error = "" & Err.Description
+        Utilities.VbHelpers.AppendLogLine(SytavexPersonal_Error)
+    End Sub
+
+
+End Class
