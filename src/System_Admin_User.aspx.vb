@@ -394,6 +394,11 @@ Errmsg:
     Public Rs As ADODB.Recordset
     Public Admin_ID, AdminID, Sql, ID, Curpage, Sytavex_Config, connstr, conn, cRs, SortMode, SortEMode As Object
 
+    'System_Admin_Error文件
+    Public Sub Error_Handler(ByRef Errmsg As Object)
+        ASPX_SYSTEM_ADMIN_ERROR.Error_Handler(Errmsg)
+    End Sub
+
     '-------------------------以下为ASP包含文件新增的内容-------------------------------
     'Include_Config.New_INC文件
     Public Property Web_Name() As Object

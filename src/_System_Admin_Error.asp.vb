@@ -25,4 +25,9 @@ Exit Sub
 Err_Handler:
 SytavexPersonal_Host_Class_Object.Error_Handler ("" & Err.Description)
 End Sub
+'登录检查出错：记下错误并结束页面，页面的其余部分不再输出
+Public Sub Error_Handler(ByVal Errmsg As Object)
+Utilities.VbHelpers.AppendLogLine("" & Errmsg)
+Response.End()
+End Sub
 End Class

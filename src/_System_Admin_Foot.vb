@@ -1,0 +1,26 @@
+Option Explicit On
+
+Imports System.Web
+
+'后台页脚：网站版权
+Public Class _System_Admin_Foot
+    Public SytavexPersonal_Host_Class_Object
+    Private Response As HttpResponse = HttpContext.Current.Response
+    Private Request As HttpRequest = HttpContext.Current.Request
+    Private Server As HttpServerUtility = HttpContext.Current.Server
+    Private Session As System.Web.SessionState.HttpSessionState = HttpContext.Current.Session
+
+    Public Sub SytavexPersonal_InitIncludeFiles()
+    End Sub
+
+    Public Sub SytavexPersonal_UnloadIncludeFiles()
+    End Sub
+
+    Public Sub SytavexPersonal_Page_Init()
+        On Error GoTo Err_Handle
+        Response.Write("<div class=""admin_foot"">" & SytavexPersonal_Host_Class_Object.Foot_CopyRight & "</div>" & vbCrLf)
+        Exit Sub
+Err_Handle:
+        Utilities.VbHelpers.AppendLogLine("" & Err.Description)
+    End Sub
+End Class
