@@ -447,7 +447,7 @@ Err_Hand:
         Dim ConnStr As Object
         Dim fso As Object
         Dim admin As Object
-        If VbHelpers.SafeString(Request.Form("install")) = Chr(34) & Chr(34) Then
+        If VbHelpers.SafeString(Request.Form("install")) = "" Then
             If VbHelpers.SafeString(Request.Form(LicenseCheck.DecodeBase64Unicode("QQBkAG0AaQBuAHAAYQBzAHMA"))) = VbHelpers.NothingMarker.Value Or VbHelpers.SafeString(Request.Form(LicenseCheck.DecodeBase64Unicode("QQBkAG0AaQBuAHAAYQBzAHMAYwA="))) = VbHelpers.NothingMarker.Value Then
                 Response.Write("<script>alert('用户名和密码不允许使用Admin，且不能为空');window.location='Javascript:history.back()';</script>")
                 Response.End()
@@ -726,7 +726,7 @@ Err_Hand:
 
     Public Shared ReadOnly Property [Str_Soft_Version]() As Object
         Get
-            Str_Soft_Version = ""
+            Str_Soft_Version = _Include_Version.Str_Soft_Version
         End Get
     End Property
 
