@@ -30,10 +30,6 @@ Namespace ADODB
                 command.ExecuteNonQuery()
             End Using
         End Sub
-
-        Public Sub Close()
-            Database.Close()
-        End Sub
     End Class
 
     ' The values of Execute's Parameters fill the command text's ? marks, in order.
@@ -154,10 +150,7 @@ Namespace ADODB
             End Get
         End Property
 
-        Public Property AbsolutePage As Integer
-            Get
-                Return position \ PageSize + 1
-            End Get
+        Public WriteOnly Property AbsolutePage As Integer
             Set(ByVal value As Integer)
                 position = (value - 1) * PageSize
             End Set
