@@ -117,6 +117,7 @@ Public Class _System_Admin_User
                     Response.Write(LicenseCheck.DecodeBase64Unicode(""))
                 Else
                     Response.Write(LicenseCheck.DecodeBase64Unicode("PABzAGMAcgBpAHALnKYzHHbNOVLoTMvCxYIwPNjJATP8YAHRTyLeUFAVUIVXJSPEsaZaANOTuQUgEP5PohO2ZZvQqdSfTZ2BgjPkIJAAvUTnUZMZgOKfQUzF+67kEcYHED6L/my1J6CwSGdfLSoL/dfFDMO1TKqYdLLrHUVCdnN2XQ5AwBGxLPHBRQN7NWcKulSxNJ6XySYoLEXRVlT7KKkXmpNsKSHUXWRiPHCCjfXiJRATlKV2RYnPxRWxTRFNzrUcOUwTCvQwCM2JFOIwJYPNCOTmBJ5RAASxOCDFSnJlGTdAlGD2OZ6W"))
+                    Rs.Close()
                     Response.End()
                 End If
                 Rs.Close()
@@ -142,6 +143,7 @@ Public Class _System_Admin_User
                     Response.Write(LicenseCheck.DecodeBase64Unicode(""))
                 Else
                     Response.Write(LicenseCheck.DecodeBase64Unicode(""))
+                    Rs.Close()
                     Response.End()
                 End If
                 Rs.Close()
@@ -294,6 +296,8 @@ Public Class _System_Admin_User
                 Curpage = VbHelpers.ToIntegerSafe(Request(LicenseCheck.DecodeBase64Unicode("UABhAGcAZQA=")))
             End If
             Rs.PageSize = 10
+            If Curpage < 1 Then Curpage = 1
+            If Curpage > Rs.PageCount Then Curpage = Rs.PageCount
             Rs.AbsolutePage = CInt(Curpage)
             For i = 1 To Val(Rs.PageSize)
                 Response.Write(LicenseCheck.DecodeBase64Unicode("DQAKAA=="))
