@@ -467,13 +467,16 @@ Err_Hand:
             End If
             conn = New ADODB.Connection()
             ConnStr = "DBQ=" & Server.MapPath("" & Safe_Date & "") & LicenseCheck.DecodeBase64Unicode("OwBkAFZItOA5CBLDtxR2DViHDCEuPKAUrjMvAKSWxkUwQSKJUOBFHNIIXnIbCGTYutOkBAFQywGgSACTWLXtPEBRRRAoXM2PwBGkNRLXOPI6DV==")
+            On Error Resume Next
             conn.Open(ConnStr)
             If Err.Number <> 0 Then
                 Err.Clear()
+                On Error GoTo Err_Hand
                 conn = Nothing
                 Response.Write("<script>alert('无法连接数据库数据库！');window.location='Javascript:history.back()';</script>")
                 Response.End()
             End If
+            On Error GoTo Err_Hand
             admin = New ADODB.Recordset()
             admin.Open("select top 1 * from Admin", conn, 1, 3)
             admin("Admin_User") = Trim(VbHelpers.SafeString(Request.Form(LicenseCheck.DecodeBase64Unicode("QQBkAG0AaQBuAHUAcwBlAHIA"))))
@@ -481,6 +484,8 @@ Err_Hand:
             admin.Update()
             admin.Close()
             admin = Nothing
+            conn.Close()
+            conn = Nothing
             '删除安装程序
             fso = New Scripting.FileSystemObject()
             If fso.FileExists(Server.MapPath("Index.Aspx")) Then

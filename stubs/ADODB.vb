@@ -30,6 +30,10 @@ Namespace ADODB
                 command.ExecuteNonQuery()
             End Using
         End Sub
+
+        Public Sub Close()
+            Database.Close()
+        End Sub
     End Class
 
     ' The values of Execute's Parameters fill the command text's ? marks, in order.
