@@ -6,7 +6,7 @@ Partial Public Class _Include_Mode
 			Creat_ContClass = SytavexPersonal_Host_Class_Object.Creat_ContClass()
 			If Err.Number = 438 Then
 				Err.Clear()
-				Creat_ContClass = Slot1
+				Creat_ContClass = _creatContClassFallback
 			End If
 		End Get
 		Set(NewCreat_ContClass As Object)
@@ -14,7 +14,7 @@ Partial Public Class _Include_Mode
 			SytavexPersonal_Host_Class_Object.Creat_ContClass = NewCreat_ContClass
 			If Err.Number = 438 Then
 				Err.Clear()
-				Slot1 = NewCreat_ContClass
+				_creatContClassFallback = NewCreat_ContClass
 			End If
 		End Set
 	End Property
@@ -25,7 +25,7 @@ Partial Public Class _Include_Mode
 			SortID = SytavexPersonal_Host_Class_Object.SortID()
 			If Err.Number = 438 Then
 				Err.Clear()
-				SortID = Slot2
+				SortID = _sortIdFallback
 			End If
 		End Get
 		Set(NewSortID As Object)
@@ -33,7 +33,7 @@ Partial Public Class _Include_Mode
 			SytavexPersonal_Host_Class_Object.SortID = NewSortID
 			If Err.Number = 438 Then
 				Err.Clear()
-				Slot2 = NewSortID
+				_sortIdFallback = NewSortID
 			End If
 		End Set
 	End Property
@@ -44,7 +44,7 @@ Partial Public Class _Include_Mode
 			ClassID = SytavexPersonal_Host_Class_Object.ClassID()
 			If Err.Number = 438 Then
 				Err.Clear()
-				ClassID = Slot3
+				ClassID = _classIdFallback
 			End If
 		End Get
 		Set(NewClassID As Object)
@@ -52,7 +52,7 @@ Partial Public Class _Include_Mode
 			SytavexPersonal_Host_Class_Object.ClassID = NewClassID
 			If Err.Number = 438 Then
 				Err.Clear()
-				Slot3 = NewClassID
+				_classIdFallback = NewClassID
 			End If
 		End Set
 	End Property
@@ -63,7 +63,7 @@ Partial Public Class _Include_Mode
 			Mode = SytavexPersonal_Host_Class_Object.Mode()
 			If Err.Number = 438 Then
 				Err.Clear()
-				Mode = Slot4
+				Mode = _modeFallback
 			End If
 		End Get
 		Set(NewMode As Object)
@@ -71,7 +71,7 @@ Partial Public Class _Include_Mode
 			SytavexPersonal_Host_Class_Object.Mode = NewMode
 			If Err.Number = 438 Then
 				Err.Clear()
-				Slot4 = NewMode
+				_modeFallback = NewMode
 			End If
 		End Set
 	End Property
@@ -82,7 +82,7 @@ Partial Public Class _Include_Mode
 			SytavexPersonal_Action = SytavexPersonal_Host_Class_Object.SytavexPersonal_Action()
 			If Err.Number = 438 Then
 				Err.Clear()
-				SytavexPersonal_Action = Slot5
+				SytavexPersonal_Action = _actionFallback
 			End If
 		End Get
 		Set(NewSytavexPersonal_Action As Object)
@@ -90,18 +90,18 @@ Partial Public Class _Include_Mode
 			SytavexPersonal_Host_Class_Object.SytavexPersonal_Action = NewSytavexPersonal_Action
 			If Err.Number = 438 Then
 				Err.Clear()
-				Slot5 = NewSytavexPersonal_Action
+				_actionFallback = NewSytavexPersonal_Action
 			End If
 		End Set
 	End Property
 
-	Public Property ResultSet() As Object
+	Public Property Rs() As Object
 		Get
 			On Error Resume Next
-			ResultSet = SytavexPersonal_Host_Class_Object.Rs()
+			Rs = SytavexPersonal_Host_Class_Object.Rs()
 			If Err.Number = 438 Then
 				Err.Clear()
-				ResultSet = Slot6
+				Rs = _rsFallback
 			End If
 		End Get
 		Set(NewRs As Object)
@@ -109,7 +109,7 @@ Partial Public Class _Include_Mode
 			SytavexPersonal_Host_Class_Object.Rs = NewRs
 			If Err.Number = 438 Then
 				Err.Clear()
-				Slot6 = NewRs
+				_rsFallback = NewRs
 			End If
 		End Set
 	End Property
@@ -120,7 +120,7 @@ Partial Public Class _Include_Mode
 			SortName = SytavexPersonal_Host_Class_Object.SortName()
 			If Err.Number = 438 Then
 				Err.Clear()
-				SortName = Slot7
+				SortName = _sortNameFallback
 			End If
 		End Get
 		Set(NewSortName As Object)
@@ -128,7 +128,7 @@ Partial Public Class _Include_Mode
 			SytavexPersonal_Host_Class_Object.SortName = NewSortName
 			If Err.Number = 438 Then
 				Err.Clear()
-				Slot7 = NewSortName
+				_sortNameFallback = NewSortName
 			End If
 		End Set
 	End Property
@@ -139,7 +139,7 @@ Partial Public Class _Include_Mode
 			SortDirName = SytavexPersonal_Host_Class_Object.SortDirName()
 			If Err.Number = 438 Then
 				Err.Clear()
-				SortDirName = Slot8
+				SortDirName = _sortDirNameFallback
 			End If
 		End Get
 		Set(NewSortDirName As Object)
@@ -147,7 +147,7 @@ Partial Public Class _Include_Mode
 			SytavexPersonal_Host_Class_Object.SortDirName = NewSortDirName
 			If Err.Number = 438 Then
 				Err.Clear()
-				Slot8 = NewSortDirName
+				_sortDirNameFallback = NewSortDirName
 			End If
 		End Set
 	End Property
@@ -158,7 +158,7 @@ Partial Public Class _Include_Mode
 			SortMode = SytavexPersonal_Host_Class_Object.SortMode()
 			If Err.Number = 438 Then
 				Err.Clear()
-				SortMode = Slot9
+				SortMode = _sortModeFallback
 			End If
 		End Get
 		Set(NewSortMode As Object)
@@ -166,7 +166,7 @@ Partial Public Class _Include_Mode
 			SytavexPersonal_Host_Class_Object.SortMode = NewSortMode
 			If Err.Number = 438 Then
 				Err.Clear()
-				Slot9 = NewSortMode
+				_sortModeFallback = NewSortMode
 			End If
 		End Set
 	End Property
@@ -177,7 +177,7 @@ Partial Public Class _Include_Mode
 			ClassName = SytavexPersonal_Host_Class_Object.ClassName()
 			If Err.Number = 438 Then
 				Err.Clear()
-				ClassName = Slot10
+				ClassName = _classNameFallback
 			End If
 		End Get
 		Set(NewClassName As Object)
@@ -185,7 +185,7 @@ Partial Public Class _Include_Mode
 			SytavexPersonal_Host_Class_Object.ClassName = NewClassName
 			If Err.Number = 438 Then
 				Err.Clear()
-				Slot10 = NewClassName
+				_classNameFallback = NewClassName
 			End If
 		End Set
 	End Property
@@ -196,7 +196,7 @@ Partial Public Class _Include_Mode
 			ClassCreatName = SytavexPersonal_Host_Class_Object.ClassCreatName()
 			If Err.Number = 438 Then
 				Err.Clear()
-				ClassCreatName = Slot11
+				ClassCreatName = _classCreatNameFallback
 			End If
 		End Get
 		Set(NewClassCreatName As Object)
@@ -204,7 +204,7 @@ Partial Public Class _Include_Mode
 			SytavexPersonal_Host_Class_Object.ClassCreatName = NewClassCreatName
 			If Err.Number = 438 Then
 				Err.Clear()
-				Slot11 = NewClassCreatName
+				_classCreatNameFallback = NewClassCreatName
 			End If
 		End Set
 	End Property
@@ -215,7 +215,7 @@ Partial Public Class _Include_Mode
 			ModeMenu = SytavexPersonal_Host_Class_Object.ModeMenu()
 			If Err.Number = 438 Then
 				Err.Clear()
-				ModeMenu = Slot12
+				ModeMenu = _modeMenuFallback
 			End If
 		End Get
 		Set(NewModeMenu As Object)
@@ -223,18 +223,18 @@ Partial Public Class _Include_Mode
 			SytavexPersonal_Host_Class_Object.ModeMenu = NewModeMenu
 			If Err.Number = 438 Then
 				Err.Clear()
-				Slot12 = NewModeMenu
+				_modeMenuFallback = NewModeMenu
 			End If
 		End Set
 	End Property
 
-	Public Property Connection() As Object
+	Public Property conn() As Object
 		Get
 			On Error Resume Next
-			Connection = SytavexPersonal_Host_Class_Object.conn()
+			conn = SytavexPersonal_Host_Class_Object.conn()
 			If Err.Number = 438 Then
 				Err.Clear()
-				Connection = Slot13
+				conn = _connFallback
 			End If
 		End Get
 		Set(Newconn As Object)
@@ -242,7 +242,7 @@ Partial Public Class _Include_Mode
 			SytavexPersonal_Host_Class_Object.conn = Newconn
 			If Err.Number = 438 Then
 				Err.Clear()
-				Slot13 = Newconn
+				_connFallback = Newconn
 			End If
 		End Set
 	End Property

@@ -3,7 +3,7 @@ Imports Microsoft.VisualBasic
 #End Region
 Partial Public Class _Include_Mode
     Public SytavexPersonal_Host_Class_Object As Object
-    Private Slot1, Slot2, Slot3, Slot4, Slot5, Slot6, Slot7, Slot8, Slot9, Slot10, Slot11, Slot12 As Object, Slot13 As Object
+    Private _creatContClassFallback, _sortIdFallback, _classIdFallback, _modeFallback, _actionFallback, _rsFallback, _sortNameFallback, _sortDirNameFallback, _sortModeFallback, _classNameFallback, _classCreatNameFallback, _modeMenuFallback, _connFallback As Object
     Private Response As System.Web.HttpResponse = System.Web.HttpContext.Current.Response
     Private Request As System.Web.HttpRequest = System.Web.HttpContext.Current.Request
     Private Application As System.Web.HttpApplicationState = System.Web.HttpContext.Current.Application
