@@ -8,26 +8,6 @@ Partial Public Class _Include_SytaVex_CreatFile
     '* Dim 变量声明
     '********************************************************
     Public SytavexPersonal_Host_Class_Object
-    Dim _valueSlotOne
-    Dim _valueSlotTwo
-    Dim _valueSlotThree
-    Dim _valueSlotFour
-    Dim _valueSlotFive
-    Dim _footECopyRightValue
-    Dim _footCopyRightValue
-    Dim _footCertValue
-    Dim _creatContClassValue
-    Dim _creatIndexClassValue
-    Dim _creatPageContValue
-    Dim _sortIdFallback
-    Dim _classIdValue
-    Dim _modeValue
-    Dim _modeMenuValue
-    Dim _connValue
-    Dim _sortDirNameValue
-    Dim _classNameValue
-    Dim _classCreatNameValue
-    Dim _extraValue
     Dim _titleFallback
     Dim _pageFallback
     Dim _sortNameFallback
