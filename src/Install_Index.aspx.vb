@@ -798,19 +798,19 @@ Err_Hand:
         End Set
     End Property
 
-    Public Sub Md5StepFF(ByRef a, ByRef b, ByRef c, ByRef d, ByRef x, ByRef s, ByRef ac)
+    Public Sub md5_FF(ByRef a, ByRef b, ByRef c, ByRef d, ByRef x, ByRef s, ByRef ac)
         ASPX_INCLUDE_MD5.md5_FF(a, b, c, d, x, s, ac)
     End Sub
 
-    Public Sub Md5StepGG(ByRef a, ByRef b, ByRef c, ByRef d, ByRef x, ByRef s, ByRef ac)
+    Public Sub md5_GG(ByRef a, ByRef b, ByRef c, ByRef d, ByRef x, ByRef s, ByRef ac)
         ASPX_INCLUDE_MD5.md5_GG(a, b, c, d, x, s, ac)
     End Sub
 
-    Public Sub Md5StepHH(ByRef a, ByRef b, ByRef c, ByRef d, ByRef x, ByRef s, ByRef ac)
+    Public Sub md5_HH(ByRef a, ByRef b, ByRef c, ByRef d, ByRef x, ByRef s, ByRef ac)
         ASPX_INCLUDE_MD5.md5_HH(a, b, c, d, x, s, ac)
     End Sub
 
-    Public Sub Md5StepII(ByRef a, ByRef b, ByRef c, ByRef d, ByRef x, ByRef s, ByRef ac)
+    Public Sub md5_II(ByRef a, ByRef b, ByRef c, ByRef d, ByRef x, ByRef s, ByRef ac)
         ASPX_INCLUDE_MD5.md5_II(a, b, c, d, x, s, ac)
     End Sub
 
@@ -830,20 +830,20 @@ Err_Hand:
         AddUnsigned = ASPX_INCLUDE_MD5.AddUnsigned(lX, lY)
     End Function
 
-    Public Function Md5FunctionF(ByRef x, ByRef y, ByRef z)
-        Md5FunctionF = ASPX_INCLUDE_MD5.md5_F(x, y, z)
+    Public Function md5_F(ByRef x, ByRef y, ByRef z)
+        md5_F = ASPX_INCLUDE_MD5.md5_F(x, y, z)
     End Function
 
-    Public Function Md5FunctionG(ByRef x, ByRef y, ByRef z)
-        Md5FunctionG = ASPX_INCLUDE_MD5.md5_G(x, y, z)
+    Public Function md5_G(ByRef x, ByRef y, ByRef z)
+        md5_G = ASPX_INCLUDE_MD5.md5_G(x, y, z)
     End Function
 
-    Public Function Md5FunctionH(ByRef x, ByRef y, ByRef z)
-        Md5FunctionH = ASPX_INCLUDE_MD5.md5_H(x, y, z)
+    Public Function md5_H(ByRef x, ByRef y, ByRef z)
+        md5_H = ASPX_INCLUDE_MD5.md5_H(x, y, z)
     End Function
 
-    Public Function Md5FunctionI(ByRef x, ByRef y, ByRef z)
-        Md5FunctionI = ASPX_INCLUDE_MD5.md5_I(x, y, z)
+    Public Function md5_I(ByRef x, ByRef y, ByRef z)
+        md5_I = ASPX_INCLUDE_MD5.md5_I(x, y, z)
     End Function
 
     Public Function ConvertToWordArray(ByRef sMessage)
