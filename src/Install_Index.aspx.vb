@@ -201,8 +201,7 @@ Public Class _Install
         SytavexPersonal_UnloadIncludeFiles()
         Exit Sub
 SytavexPersonal_Page_Init_Error:
-        Dim errorText As String = "" & Err.Description
-        VbHelpers.AppendLogLine(errorText)
+        VbHelpers.AppendLogLine("" & Err.Description)
     End Sub
 
     Public Sub step1()
@@ -273,8 +272,7 @@ SytavexPersonal_Page_Init_Error:
         Response.Write(LicenseCheck.DecodeBase64Unicode("PAAvAHQAYQBiAGwAZQA+AA0A"))
         Exit Sub
 Err_Hand:
-        Dim errorText As String = "step1: " & Err.Description
-        VbHelpers.AppendLogLine(errorText)
+        VbHelpers.AppendLogLine("step1: " & Err.Description)
     End Sub
 
     Public Sub step2()
@@ -387,8 +385,7 @@ Err_Hand:
         Response.Write(LicenseCheck.DecodeBase64Unicode("PAAvAHQAYQBiAGwAZQA+AA0A"))
         Exit Sub
 Err_Hand:
-        Dim errorText As String = "step2: " & Err.Description
-        VbHelpers.AppendLogLine(errorText)
+        VbHelpers.AppendLogLine("step2: " & Err.Description)
     End Sub
 
     Public Sub step3()
@@ -437,8 +434,7 @@ Err_Hand:
         Response.Write(LicenseCheck.DecodeBase64Unicode("PAAvAHQAYQBiAGwAZQA+AA0A"))
         Exit Sub
 Err_Hand:
-        Dim errorText As String = "step3: " & Err.Description
-        VbHelpers.AppendLogLine(errorText)
+        VbHelpers.AppendLogLine("step3: " & Err.Description)
     End Sub
 
     Public Sub step4()
@@ -509,8 +505,7 @@ Err_Hand:
         End If
         Exit Sub
 Err_Hand:
-        Dim errorText As String = "step4: " & Err.Description
-        VbHelpers.AppendLogLine(errorText)
+        VbHelpers.AppendLogLine("step4: " & Err.Description)
     End Sub
 
     Public Property [Web_Name]() As Object

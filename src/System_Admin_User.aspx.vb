@@ -389,8 +389,7 @@ Public Class _System_Admin_User
         SytavexPersonal_UnloadIncludeFiles()
         Exit Sub
 Errmsg:
-        Dim s As String = LicenseCheck.DecodeBase64Unicode("") & Err.Description
-        Call VbHelpers.AppendLogLine(s)
+        Call VbHelpers.AppendLogLine(LicenseCheck.DecodeBase64Unicode("") & Err.Description)
     End Sub
 
     '防止转移代码

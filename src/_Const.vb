@@ -71,8 +71,7 @@ Public Class _Const
         Exit Sub
 
 err_:
-        Dim errorText As String = "%经@" & Err.Description
-        AppendLogLine(errorText)
+        AppendLogLine("%经@" & Err.Description)
     End Sub
 
 

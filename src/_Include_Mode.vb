@@ -21,9 +21,7 @@ Partial Public Class _Include_Mode
         Exit Sub
 
 SytavexPersonal_Err:
-        Dim SytavexPersonal_Error As String
-        SytavexPersonal_Error = "" & Err.Description
-        Utilities.VbHelpers.AppendLogLine(SytavexPersonal_Error)
+        Utilities.VbHelpers.AppendLogLine("" & Err.Description)
     End Sub
 
 

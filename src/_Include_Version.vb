@@ -18,9 +18,8 @@ Public Class _Include_Version
         On Error GoTo Err_Handle
     Exit_Err_Handle:
         Exit Sub
-        Dim Errmsgstringh7710
     Err_Handle:
-        Errmsgstringh7710 = LicenseCheck.DecodeBase64Unicode("") & Err.Description : Utilities.VbHelpers.AppendLogLine(Errmsgstringh7710)
+        Utilities.VbHelpers.AppendLogLine(LicenseCheck.DecodeBase64Unicode("") & Err.Description)
         GoTo Exit_Err_Handle
     End Sub
 End Class
