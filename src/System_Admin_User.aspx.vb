@@ -105,7 +105,7 @@ Public Class _System_Admin_User
             Admin_Lock = Me.SytaVex_Eck(Request(LicenseCheck.DecodeBase64Unicode("QQBkAG0AaQBuAF8ATABvAGMAawA=")))
             If VbHelpers.NormalizeValue(Admin_User) <> VbHelpers.NothingMarker.Value And VbHelpers.NormalizeValue(Admin_Pass) <> VbHelpers.NothingMarker.Value And VbHelpers.NormalizeValue(Admin_Lock) <> VbHelpers.NothingMarker.Value Then
                 Rs = New ADODB.Recordset
-                Rs.Open(LicenseCheck.DecodeBase64Unicode("") & Replace(CStr(Admin_User), "'", "''") & LicenseCheck.DecodeBase64Unicode("JwA="), conn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
+                Rs.Open(LicenseCheck.DecodeBase64Unicode("") & Replace(Admin_User, "'", "''") & LicenseCheck.DecodeBase64Unicode("JwA="), conn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
                 If Rs.EOF Then
                     Rs.AddNew()
                     Rs.Fields(LicenseCheck.DecodeBase64Unicode("QQBkAG0AaQBuAF8AVQBzAGUAcgA=")).Value = Admin_User
@@ -298,8 +298,8 @@ Public Class _System_Admin_User
             Rs.PageSize = 10
             If Curpage < 1 Then Curpage = 1
             If Curpage > Rs.PageCount Then Curpage = Rs.PageCount
-            Rs.AbsolutePage = CInt(Curpage)
-            For i = 1 To Val(Rs.PageSize)
+            Rs.AbsolutePage = Curpage
+            For i = 1 To Rs.PageSize
                 Response.Write(LicenseCheck.DecodeBase64Unicode("DQAKAA=="))
                 Response.Write(LicenseCheck.DecodeBase64Unicode("IAAgACAAIAAgACAAIAAgACAAIAA8AHQAcgA+AA0A"))
                 Response.Write(LicenseCheck.DecodeBase64Unicode("IAAgACAAIPPbGYWWKIZpTCLQBGWwNKHTAEB9WKSWSCFsNQVGeKKkAKnEdAY6SGCEQwB6GCFTQELbCPbLIoOfQNvSmnGeXN0RMiFuUPWJZjYECXqQRaU6QVHCKGOrKZGZbNRzVZDNHPEqQLOZBPMbJBBMkQKmFJsSKNFpYOIQRdM3LCiPNTW7WABPpDDuHA3R"))
@@ -614,7 +614,7 @@ Errmsg:
             theInstalledObjects = ASPX_INCLUDE_FUNCTION.theInstalledObjects
         End Get
         Set(ByVal Value As Object)
-            ASPX_INCLUDE_FUNCTION.theInstalledObjects = CType(Value, Object())
+            ASPX_INCLUDE_FUNCTION.theInstalledObjects = Value
         End Set
     End Property
     Public Sub SytaVex_CreatHtml(ByRef CreatFile As Object, ByRef CreatTemp As Object)
@@ -697,7 +697,7 @@ Errmsg:
             m_lOnBits = ASPX_INCLUDE_MD5.m_lOnBits
         End Get
         Set(ByVal Value As Object)
-            ASPX_INCLUDE_MD5.m_lOnBits = CType(Value, Object())
+            ASPX_INCLUDE_MD5.m_lOnBits = Value
         End Set
     End Property
     Public Property m_l2Power() As Object
@@ -705,7 +705,7 @@ Errmsg:
             m_l2Power = ASPX_INCLUDE_MD5.m_l2Power
         End Get
         Set(ByVal Value As Object)
-            ASPX_INCLUDE_MD5.m_l2Power = CType(Value, Object())
+            ASPX_INCLUDE_MD5.m_l2Power = Value
         End Set
     End Property
     Public Property Pmode() As Object
