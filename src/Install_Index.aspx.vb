@@ -474,7 +474,7 @@ Err_Hand:
             End If
             On Error GoTo Err_Hand
             admin = New ADODB.Recordset()
-            admin.Open("select top 1 * from Admin", conn, 1, 3)
+            admin.Open("select top 1 * from Admin", conn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
             admin("Admin_User") = Trim(VbHelpers.SafeString(Request.Form(LicenseCheck.DecodeBase64Unicode("QQBkAG0AaQBuAHUAcwBlAHIA"))))
             admin("Admin_Pass") = MD5(Trim(VbHelpers.SafeString(Request.Form(LicenseCheck.DecodeBase64Unicode("QQBkAG0AaQBuAHAAYQBzAHMA")))), Pmode)
             admin.Update()
