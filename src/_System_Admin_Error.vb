@@ -1,6 +1,4 @@
 Imports System.Web
-Imports System.Data.OleDb
-Imports System.Security.Cryptography
 Public Class _System_Admin_Error
 Public SytavexPersonal_Host_Class_Object As Object
 Private Response As HttpResponse = System.Web.HttpContext.Current.Response
