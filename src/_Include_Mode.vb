@@ -1,6 +1,4 @@
 Imports Microsoft.VisualBasic
-#Region " WebForm1 的 Namespace 宣告"
-#End Region
 Partial Public Class _Include_Mode
     Public SytavexPersonal_Host_Class_Object As Object
     Private _creatContClassFallback, _sortIdFallback, _classIdFallback, _modeFallback, _actionFallback, _rsFallback, _sortNameFallback, _sortDirNameFallback, _sortModeFallback, _classNameFallback, _classCreatNameFallback, _modeMenuFallback, _connFallback As Object
